@@ -319,6 +319,7 @@ Public Class Form1
         ' 60 otherwise. On a mismatch, total_pages_count_inc is set to page_to + 64, so the test
         ' below falls into the completion branch and the transfer stops after this block.
         If byte_array(256) <> device_threshold_byte Then
+            Timer2.Stop()
             MessageBox.Show("Terminating early. First byte not 57")
             total_pages_count_inc = (Convert.ToInt32(page_to.Text) + 64)
         End If
@@ -373,8 +374,8 @@ Public Class Form1
             Application.DoEvents()
         Else
             actionValue = 0
-            MessageBox.Show("Transfer complete")
             Timer2.Stop()
+            MessageBox.Show("Transfer complete")
             file.Close()
             fileisopen = False
         End If
@@ -408,13 +409,13 @@ Public Class Form1
         plot_double_array(598) = byte_array(9) * 256 + byte_array(8)
         plot_double_array(599) = byte_array(11) * 256 + byte_array(10)
 
-        ' Raw values above 32767 are turned into negative readings.
-        If plot_double_array(594) > 32767 Then plot_double_array(594) = -(65536 - plot_double_array(594) + 1)
-        If plot_double_array(595) > 32767 Then plot_double_array(595) = -(65536 - plot_double_array(595) + 1)
-        If plot_double_array(596) > 32767 Then plot_double_array(596) = -(65536 - plot_double_array(596) + 1)
-        If plot_double_array(597) > 32767 Then plot_double_array(597) = -(65536 - plot_double_array(597) + 1)
-        If plot_double_array(598) > 32767 Then plot_double_array(598) = -(65536 - plot_double_array(598) + 1)
-        If plot_double_array(599) > 32767 Then plot_double_array(599) = -(65536 - plot_double_array(599) + 1)
+        ' Raw values above 32767 are negative readings (16-bit two's complement).
+        If plot_double_array(594) > 32767 Then plot_double_array(594) = plot_double_array(594) - 65536
+        If plot_double_array(595) > 32767 Then plot_double_array(595) = plot_double_array(595) - 65536
+        If plot_double_array(596) > 32767 Then plot_double_array(596) = plot_double_array(596) - 65536
+        If plot_double_array(597) > 32767 Then plot_double_array(597) = plot_double_array(597) - 65536
+        If plot_double_array(598) > 32767 Then plot_double_array(598) = plot_double_array(598) - 65536
+        If plot_double_array(599) > 32767 Then plot_double_array(599) = plot_double_array(599) - 65536
 
         plot_double_array(594) = plot_double_array(594) * 0.000732
         plot_double_array(595) = plot_double_array(595) * 0.000732

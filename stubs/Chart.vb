@@ -109,7 +109,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                     End Using
                 End If
                 Using brush As New SolidBrush(s.Color)
-                    e.Graphics.DrawString(s.Name, font, brush, Width - 160, legendY)
+                    e.Graphics.DrawString(s.Name, font, brush, 4, legendY)
                 End Using
                 legendY += font.Height
             Next
