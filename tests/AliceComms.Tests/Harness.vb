@@ -5,7 +5,7 @@ Imports System.Reflection
 
 ' Form1 made and shown as the program does, with the logger stand-in's memory in a temporary file
 ' (no logger when pages is Nothing). Message boxes are read and closed as a person would, after
-' HoldBoxes seconds; a folder dialog is answered with FolderToChoose.
+' HoldBoxes seconds, and their texts kept in Boxes; a folder dialog is answered with FolderToChoose.
 Public Class Harness
     Implements IDisposable
 
@@ -57,18 +57,24 @@ Public Class Harness
         End Get
     End Property
 
+    ' Under Mono, Form1's text replies are handled on the serial thread (the hidden incomingTextBox
+    ' has no handle, so InvokeRequired is False): once the result shows, the handler is let finish.
     Public Function Until(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
         Dim deadline = DateTime.Now.AddSeconds(seconds)
         Do Until condition()
             If DateTime.Now > deadline Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
+            Pump(0.01)
         Loop
+        Pump(0.1)
         Return True
     End Function
 
     Public Sub Pump(seconds As Double)
-        Until(Function() False, seconds)
+        Dim deadline = DateTime.Now.AddSeconds(seconds)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While DateTime.Now < deadline
     End Sub
 
     Public Function Box(text As String, Optional seconds As Double = 10) As Boolean
@@ -104,12 +110,10 @@ Public Class Harness
             Return
         End Try
         For Each dialog In forms.Where(Function(f) f IsNot Form)
-            If Not seen.ContainsKey(dialog) Then
-                seen(dialog) = DateTime.Now
-                Dim text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                If text IsNot Nothing Then SyncLock Boxes : Boxes.Add(CStr(text.GetValue(dialog))) : End SyncLock
-            End If
+            If Not seen.ContainsKey(dialog) Then seen(dialog) = DateTime.Now
             If DateTime.Now < seen(dialog).AddSeconds(HoldBoxes) OrElse Not answered.Add(dialog) Then Continue For
+            Dim text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If text IsNot Nothing Then Boxes.Add(CStr(text.GetValue(dialog)))
             If FolderToChoose IsNot Nothing AndAlso TypeOf dialog.AcceptButton Is Button Then
                 dialog.BeginInvoke(New Action(AddressOf CType(dialog.AcceptButton, Button).PerformClick))
             Else
