@@ -42,15 +42,18 @@ Namespace Global.System.IO.Ports
             line.Start(commands)
         End Sub
 
-        ' Commands are 17 characters from "$$$"; anything between them is dropped.
+        ' Commands are 17 characters from "$$$"; anything between them is dropped. Form1 writes from
+        ' its own thread and from the serial one.
         Public Sub Write(text As String)
-            sent += text
-            Dim start = sent.IndexOf("$$$")
-            Do While start >= 0 AndAlso sent.Length - start >= 17
-                commands.Add(sent.Substring(start, 17))
-                sent = sent.Substring(start + 17)
-                start = sent.IndexOf("$$$")
-            Loop
+            SyncLock commands
+                sent += text
+                Dim start = sent.IndexOf("$$$")
+                Do While start >= 0 AndAlso sent.Length - start >= 17
+                    commands.Add(sent.Substring(start, 17))
+                    sent = sent.Substring(start + 17)
+                    start = sent.IndexOf("$$$")
+                Loop
+            End SyncLock
         End Sub
 
         Public Sub WriteLine(text As String)
