@@ -131,8 +131,9 @@ Namespace Global.System.IO.Ports
                     reply = Ascii("1")
                     did = "connected"
                 Case "3"c
-                    reply = Ascii((memory.Length \ 256).ToString())
-                    did = "counted " + (memory.Length \ 256).ToString() + " pages"
+                    Dim pages = (memory.Length \ 256).ToString()
+                    reply = Ascii(pages)
+                    did = "counted " + pages + " pages"
                 Case "5"c
                     memory = {}
                     reply = Ascii("58")

@@ -1,6 +1,13 @@
 ' Jobs 4, 5, 6, 10, 11, 12, 13 and 16: the commands that set up and check the logger.
 Public Class LoggerTests
 
+    ' Deployment is offered once the logger has confirmed an erase (Button5 is enabled last).
+    Private Shared Sub ReadyToDeploy(h As Harness)
+        h.Connect()
+        h.EraseMemory()
+        Assert.True(h.Until(Function() h.Find(Of Button)("Button5").Enabled))
+    End Sub
+
     <Fact>
     Public Sub Count_shows_pages_data_points_and_memory_usage()
         Using h As New Harness(pages:=100)
@@ -45,9 +52,7 @@ Public Class LoggerTests
     <Fact>
     Public Sub Deploy_by_magnet_sends_range_rate_and_padded_threshold()
         Using h As New Harness(pages:=1)
-            h.Connect()
-            h.EraseMemory()
-            Assert.True(h.Until(Function() h.Find(Of Button)("Button1").Enabled))
+            ReadyToDeploy(h)
             h.Find(Of ComboBox)("ComboBox1").SelectedIndex = 3
             h.Find(Of ComboBox)("ComboBox2").SelectedIndex = 4
             h.Find(Of TextBox)("aLiteGPSThresholdTB").Text = "42"
@@ -63,9 +68,7 @@ Public Class LoggerTests
     <Fact>
     Public Sub Begin_logging_sends_the_chosen_hour_day_and_month()
         Using h As New Harness(pages:=1)
-            h.Connect()
-            h.EraseMemory()
-            Assert.True(h.Until(Function() h.Find(Of Button)("Button5").Enabled))
+            ReadyToDeploy(h)
             h.Find(Of ComboBox)("ComboHour").SelectedIndex = 5
             h.Find(Of ComboBox)("ComboDay").SelectedIndex = 20
             h.Find(Of ComboBox)("ComboMonth").SelectedIndex = 10
