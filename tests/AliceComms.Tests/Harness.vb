@@ -57,6 +57,12 @@ Public Class Harness
         End Get
     End Property
 
+    ' Waits until the logger has got a command of this kind, and returns the last command it got.
+    Public Function Sent(kind As String) As String
+        Assert.True(Until(Function() Commands.Any(Function(c) c.StartsWith(kind))))
+        Return Commands.Last()
+    End Function
+
     ' Under Mono, Form1's text replies are handled on the serial thread (the hidden incomingTextBox
     ' has no handle, so InvokeRequired is False): once the result shows, the handler is let finish.
     Public Function Until(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean

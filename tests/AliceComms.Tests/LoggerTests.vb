@@ -57,8 +57,7 @@ Public Class LoggerTests
             h.Find(Of ComboBox)("ComboBox2").SelectedIndex = 4
             h.Find(Of TextBox)("aLiteGPSThresholdTB").Text = "42"
             h.Click("Button1")
-            Assert.True(h.Until(Function() h.Commands.Any(Function(c) c.StartsWith("$$$2"))))
-            Assert.StartsWith("$$$23400421111111 ->", h.Commands.Last())
+            Assert.StartsWith("$$$23400421111111 ->", h.Sent("$$$2"))
             Assert.True(h.Find(Of Panel)("Panel2").Visible)
             Assert.False(h.Find(Of Button)("Button1").Enabled)
             Assert.False(h.Find(Of Button)("Button5").Enabled)
@@ -73,8 +72,7 @@ Public Class LoggerTests
             h.Find(Of ComboBox)("ComboDay").SelectedIndex = 20
             h.Find(Of ComboBox)("ComboMonth").SelectedIndex = 10
             h.Click("Button5")
-            Assert.True(h.Until(Function() h.Commands.Any(Function(c) c.StartsWith("$$$C"))))
-            Assert.StartsWith("$$$C1205211111111 ->", h.Commands.Last())
+            Assert.StartsWith("$$$C1205211111111 ->", h.Sent("$$$C"))
             Assert.True(h.Find(Of Panel)("Panel2").Visible)
             Assert.False(h.Find(Of Button)("Button5").Enabled)
         End Using
@@ -96,8 +94,7 @@ Public Class LoggerTests
         Using h As New Harness(pages:=1)
             h.Connect()
             h.Click("enable_realtime_button")
-            Assert.True(h.Until(Function() h.Commands.Any(Function(c) c.StartsWith("$$$0"))))
-            Assert.StartsWith("$$$01211111111111 ->", h.Commands.Last())
+            Assert.StartsWith("$$$01211111111111 ->", h.Sent("$$$0"))
         End Using
     End Sub
 End Class
