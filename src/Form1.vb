@@ -153,23 +153,23 @@ Public Class Form1
             ' bytepntr keeps growing across events until the block is complete.
             For i = 0 To bytestoreadfromport - 1
                 byteval = SerialPort1.ReadByte()
-                byte_array(i + bytepntr) = byteval
+                If i + bytepntr < 16384 Then byte_array(i + bytepntr) = byteval
             Next i
             bytepntr = bytepntr + bytestoreadfromport
-            ' Export fires only when exactly 16384 bytes have accumulated, which is one full
-            ' block.
-            If bytepntr = 16384 Then exportbytes(byte_array)
+            ' Export fires once 16384 bytes, one full block, have accumulated; bytes past the block
+            ' are dropped. It runs on the UI thread, as it uses the controls and Timer2.
+            If bytepntr >= 16384 Then Me.Invoke(New Action(Sub() exportbytes(byte_array)))
         ElseIf actionValue = 9 Then
             'receive plot data
             bytestoreadfromport = SerialPort1.BytesToRead
             For i = 0 To bytestoreadfromport - 1
                 byteval = SerialPort1.ReadByte()
-                byte_array(i + bytepntr) = byteval
+                If i + bytepntr < 12 Then byte_array(i + bytepntr) = byteval
             Next i
             bytepntr = bytepntr + bytestoreadfromport
             ' A plot frame is 12 bytes, which is six 16-bit values: accel X, Y, Z and then mag X,
-            ' Y, Z.
-            If bytepntr = 12 Then plotbytes(byte_array)
+            ' Y, Z. Bytes past the frame are dropped.
+            If bytepntr >= 12 Then plotbytes(byte_array)
         End If
 
     End Sub
@@ -435,11 +435,11 @@ Public Class Form1
                 )
 
         ' Each sample is polled, so the next frame is requested only after this one has been
-        ' plotted.
+        ' plotted, and only while the plot is shown.
         actionValue = 9
         bytepntr = 0
         timestring = "$$$91111111111111"
-        SerialPort1.Write(timestring)
+        If showplot Then SerialPort1.Write(timestring)
         bytepntr = 0
     End Sub
     Private Sub updateChart(ByVal plot_double_array() As Double)
@@ -644,13 +644,13 @@ Public Class Form1
             ' The list indexes are sent rather than the item texts. For example, "+/- 16g" is
             ' index 1 and "40" is index 2.
             timedatestring = "$$$9" & ComboBox1.SelectedIndex & ComboBox2.SelectedIndex & "11111111111"
-            SerialPort1.Write(timedatestring)
+            If showplot = False Then SerialPort1.Write(timedatestring)
             Chart1.ChartAreas(0).AxisY.Minimum = -2
             Chart1.ChartAreas(0).AxisY.Maximum = 2
             Chart2.ChartAreas(0).AxisY.Minimum = -5
             Chart2.ChartAreas(0).AxisY.Maximum = 5
-            ' Each click sends the start command again. Only the chart visibility and button
-            ' caption alternate between clicks.
+            ' The start command is sent only when the plot is started. Stopping hides the charts,
+            ' and plotbytes then asks for no further frame.
             showplot = Not (showplot)
             If showplot = True Then
                 Chart1.Visible = True
@@ -693,9 +693,8 @@ Public Class Form1
         'If erase validate random number matches random integer between 0 and 99 then erase memory, else abort
         erase_validate_tb.Visible = False
         erase_validate_button.Visible = False
-        ' Int32.Parse throws when the box holds text that is not numeric, so the memory is erased
-        ' only on an exact numeric match.
-        If Int32.Parse(erase_validate_tb.Text) = erase_validate_random Then
+        ' The memory is erased only on an exact numeric match; other text gets the mismatch message.
+        If Int32.TryParse(erase_validate_tb.Text, codeint) AndAlso codeint = erase_validate_random Then
             If SerialPort1.IsOpen = True Then
                 actionValue = 5
                 Dim codestr As String = "$$$51111111111111"
