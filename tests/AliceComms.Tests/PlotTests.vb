@@ -4,7 +4,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Public Class PlotTests
 
     <Fact>
-    Public Sub Plot_shows_the_frames_the_logger_sends_and_a_second_click_hides_it()
+    Public Sub Plot_shows_the_frames_the_logger_sends_and_a_second_click_stops_it()
         Using h As New Harness(pages:=1)
             h.Connect()
             h.Click("realtimeplot")
@@ -25,9 +25,24 @@ Public Class PlotTests
             Assert.Equal("Stop real time plot", h.Find(Of Button)("realtimeplot").Text)
 
             h.Click("realtimeplot")
+            h.Pump(0.3)
+            Dim stopped = h.Commands.Length
+            h.Pump(0.5)
+            Assert.Equal(stopped, h.Commands.Length)
             Assert.False(h.Find(Of Chart)("Chart1").Visible)
             Assert.False(h.Find(Of Chart)("Chart2").Visible)
             Assert.Equal("Start real time plot", h.Find(Of Button)("realtimeplot").Text)
+        End Using
+    End Sub
+
+    ' A block of memory asked for by Resume comes in after the plot has started, ahead of its frame.
+    <Fact>
+    Public Sub Plot_goes_on_after_more_than_a_frame_comes_in_at_once()
+        Using h As New Harness(pages:=1)
+            h.Connect()
+            h.Click("resume_transfer_button")
+            h.Click("realtimeplot")
+            Assert.True(h.Until(Function() h.Commands.Count(Function(c) c.Contains(" -> frame ")) >= 5))
         End Using
     End Sub
 End Class

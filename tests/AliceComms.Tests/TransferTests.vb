@@ -41,6 +41,8 @@ Public Class TransferTests
     Public Sub Transfer_writes_every_block_the_logger_sends()
         Using h As New Harness(pages:=200)
             Dim file = Transfer(h)
+            ' Mono tells of a control used off its own thread only when asked to.
+            Control.CheckForIllegalCrossThreadCalls = True
             Assert.True(h.Box("Transfer complete"))
             AssertBlocks(h, file, 5)
             Assert.Equal("256", h.Find(Of TextBox)("TextBox3").Text)
@@ -58,6 +60,20 @@ Public Class TransferTests
             h.Pump(1)
             AssertBlocks(h, file, 1)
             Assert.Single(h.Commands.Where(Function(c) c.StartsWith("$$$8")))
+        End Using
+    End Sub
+
+    ' The plot's first frame comes in after the transfer has begun, ahead of the first block.
+    <Fact>
+    Public Sub A_frame_on_its_way_when_the_transfer_starts_does_not_stop_the_export()
+        Using h As New Harness(pages:=200)
+            h.Find(Of ComboBox)("ComboBox2").SelectedIndex = 0
+            h.Connect()
+            h.ChooseFolder(folder)
+            h.Click("realtimeplot")
+            h.Click("transferdatatopc")
+            Assert.True(h.Box("Transfer complete"))
+            Assert.Equal(16384, New FileInfo(Path.Combine(folder, "Filename.alc")).Length)
         End Using
     End Sub
 
@@ -82,6 +98,7 @@ Public Class TransferTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Control.CheckForIllegalCrossThreadCalls = False
         Directory.Delete(folder, True)
     End Sub
 End Class
