@@ -387,7 +387,7 @@ Public Class Form1
     ''' shifts every sample down by one slot and writes the newest sample at 594 to 599.
     ''' </summary>
     Private Sub plotbytes(byte_array As Byte())
-        Dim timestring As String
+        Dim codestr As String
         'plot 50 pages of accel data and 50 pages of mag data
 
 
@@ -424,7 +424,7 @@ Public Class Form1
         plot_double_array(598) = plot_double_array(598) * 0.000732
         plot_double_array(599) = plot_double_array(599) * 0.000732
 
-        timestring = plot_double_array(594).ToString
+        codestr = plot_double_array(594).ToString
         ' The chart can only be changed on the UI thread, so the update is invoked from this
         ' serial thread.
         Me.Invoke(
@@ -438,8 +438,8 @@ Public Class Form1
         ' plotted, and only while the plot is shown.
         actionValue = 9
         bytepntr = 0
-        timestring = "$$$91111111111111"
-        If showplot Then SerialPort1.Write(timestring)
+        codestr = "$$$91111111111111"
+        If showplot Then SerialPort1.Write(codestr)
         bytepntr = 0
     End Sub
     Private Sub updateChart(ByVal plot_double_array() As Double)
@@ -505,7 +505,7 @@ Public Class Form1
 
 
     Private Sub connect_Click(sender As Object, e As EventArgs) Handles connect.Click
-        Dim timedatestring As String
+        Dim codestr As String
 
         'Establish connection to logger
         data_erased = False
@@ -523,9 +523,9 @@ Public Class Form1
                 ' The logger answers "1" to this command, and receivedText then turns the Connect
                 ' button green.
                 actionValue = 1
-                timedatestring = "$$$11111111111111"
+                codestr = "$$$11111111111111"
 
-                SerialPort1.Write(timedatestring)
+                SerialPort1.Write(codestr)
                 ' A new thread is created only when none exists or the last one has finished.
                 If threadUpdateText Is Nothing Then
                     threadUpdateText = New Thread(AddressOf updateText)
@@ -584,8 +584,8 @@ Public Class Form1
         If SerialPort1.IsOpen = True Then
             TextBox4.Text = ""
             actionValue = 3 'To count datapoints there is no special timeout
-            Dim timedatestring As String = "$$$31111111111111"
-            SerialPort1.Write(timedatestring) 'write serial number to be returned with instructions to verify that correct instruction is returned
+            Dim codestr As String = "$$$31111111111111"
+            SerialPort1.Write(codestr) 'write serial number to be returned with instructions to verify that correct instruction is returned
         End If
     End Sub
 
@@ -640,11 +640,11 @@ Public Class Form1
         If SerialPort1.IsOpen = True Then
             actionValue = 9
             bytepntr = 0
-            Dim timedatestring As String
+            Dim codestr As String
             ' The list indexes are sent rather than the item texts. For example, "+/- 16g" is
             ' index 1 and "40" is index 2.
-            timedatestring = "$$$9" & ComboBox1.SelectedIndex & ComboBox2.SelectedIndex & "11111111111"
-            If showplot = False Then SerialPort1.Write(timedatestring)
+            codestr = "$$$9" & ComboBox1.SelectedIndex & ComboBox2.SelectedIndex & "11111111111"
+            If showplot = False Then SerialPort1.Write(codestr)
             Chart1.ChartAreas(0).AxisY.Minimum = -2
             Chart1.ChartAreas(0).AxisY.Maximum = 2
             Chart2.ChartAreas(0).AxisY.Minimum = -5
@@ -670,23 +670,23 @@ Public Class Form1
             actionValue = 2
             ' Builds a 17-character command: "$$$2", the g-range and rate list indexes as one
             ' digit each, the threshold, and then "1" filler.
-            Dim device_threshold_byte As String = "$$$2" & ComboBox1.SelectedIndex & ComboBox2.SelectedIndex
+            Dim codestr As String = "$$$2" & ComboBox1.SelectedIndex & ComboBox2.SelectedIndex
             Dim thresholdval As Int16
 
             ' The value is narrowed to Int16, so an entry above 32767 throws OverflowException.
             thresholdval = Convert.ToInt32(aLiteGPSThresholdTB.Text)
             If thresholdval < 10 Then
-                device_threshold_byte = device_threshold_byte + Convert.ToString(thresholdval) + "1111111111"
+                codestr = codestr + Convert.ToString(thresholdval) + "1111111111"
             ElseIf thresholdval < 100 Then
-                device_threshold_byte = device_threshold_byte + Convert.ToString(thresholdval) + "111111111"
+                codestr = codestr + Convert.ToString(thresholdval) + "111111111"
             ElseIf thresholdval < 1000 Then
-                device_threshold_byte = device_threshold_byte + Convert.ToString(thresholdval) + "11111111"
+                codestr = codestr + Convert.ToString(thresholdval) + "11111111"
             Else
-                device_threshold_byte = device_threshold_byte + Convert.ToString(thresholdval) + "1111111"
+                codestr = codestr + Convert.ToString(thresholdval) + "1111111"
             End If
 
 
-            SerialPort1.Write(device_threshold_byte)
+            SerialPort1.Write(codestr)
         End If
     End Sub
     Private Sub erase_validate_button_Click(sender As Object, e As EventArgs) Handles erase_validate_button.Click
@@ -809,9 +809,9 @@ Public Class Form1
         If SerialPort1.IsOpen = True Then
             actionValue = 10
             bytepntr = 0
-            Dim timedatestring As String
-            timedatestring = "$$$0" & ComboBox1.SelectedIndex & ComboBox2.SelectedIndex & "11111111111"
-            SerialPort1.Write(timedatestring)
+            Dim codestr As String
+            codestr = "$$$0" & ComboBox1.SelectedIndex & ComboBox2.SelectedIndex & "11111111111"
+            SerialPort1.Write(codestr)
         End If
     End Sub
 
@@ -830,9 +830,9 @@ Public Class Form1
         If SerialPort1.IsOpen = True Then
             actionValue = 11
             bytepntr = 0
-            Dim tempstring As String
-            tempstring = "$$$A1111111111111"
-            SerialPort1.Write(tempstring)
+            Dim codestr As String
+            codestr = "$$$A1111111111111"
+            SerialPort1.Write(codestr)
         End If
 
     End Sub
