@@ -304,21 +304,21 @@ Public Class Form1
         'Export 6 pages in one byte array as at any time the serial comms will be able to catch up with 6 pages.
         'Byte array increases by one unit if more than byte 256 is accessed as it starts from zero.
         Dim byteindexstr As String
-        Dim device_threshold_byte As Integer
+        Dim device_marker_byte As Integer
         Dim byteindex_length As Integer
         Dim codestr As String
         file.Write(byte_array, 0, 16384)
 
         If deviceSelect.SelectedIndex = 0 Then
-            device_threshold_byte = 57
+            device_marker_byte = 57
         Else
-            device_threshold_byte = 60
+            device_marker_byte = 60
         End If
 
         ' Byte 256 of each block is compared with 57 when deviceSelect index 0 is chosen, and with
         ' 60 otherwise. On a mismatch, total_pages_count_inc is set to page_to + 64, so the test
         ' below falls into the completion branch and the transfer stops after this block.
-        If byte_array(256) <> device_threshold_byte Then
+        If byte_array(256) <> device_marker_byte Then
             Timer2.Stop()
             MessageBox.Show("Terminating early. First byte not 57")
             total_pages_count_inc = (Convert.ToInt32(page_to.Text) + 64)
