@@ -88,14 +88,6 @@ Public Class Form1
 
         Label5.Text = Today.ToString("dd/MM/yy")
 
-        ' Pull specific portions of the date out of the date time value.
-        Dim currenthour = Today.Hour       ' Gets the hour in integer form.
-        Dim currentmin = Today.Minute
-        Dim currentsec = Today.Second
-        Dim currentday = Today.Day       ' Gets the day in integer form.
-        Dim currentmonth = Today.Month ' Gets the month in integer form.
-        Dim currentyear = Today.Year
-
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
@@ -190,7 +182,6 @@ Public Class Form1
             ' The display is replaced rather than appended, so each branch below sees only the
             ' latest chunk. The exception is actionValue 7, which collects its chunks in
             ' TextBox3h.
-            incomingTextBox.Text = ""
             incomingTextBox.Text = text
             If actionValue = 7 Then
                 ' Get time and date
@@ -424,7 +415,6 @@ Public Class Form1
         plot_double_array(598) = plot_double_array(598) * 0.000732
         plot_double_array(599) = plot_double_array(599) * 0.000732
 
-        codestr = plot_double_array(594).ToString
         ' The chart can only be changed on the UI thread, so the update is invoked from this
         ' serial thread.
         Me.Invoke(
@@ -897,11 +887,7 @@ Public Class Form1
         'Then turn off power supply of the whole circuit
         'Reset time and date back to ones before the time is received from the daily diary.
         If SerialPort1.IsOpen = True Then
-            Dim byteindexstr As String
-            Dim byteindex_length As Integer
             Dim codestr As String
-            byteindexstr = total_pages_count_inc.ToString
-            byteindex_length = byteindexstr.Length
             codestr = "$$$B1111111111111"
             SerialPort1.Write(codestr)
         End If
