@@ -441,14 +441,14 @@ Public Class Form1
         Me.Chart2.Series("Mag Z axis").Points.Clear()
 
         For cntr3 = 0 To 99
-            Me.Chart1.Series("Acc X axis").Points.AddY(plot_double_array(CInt(cntr3) * 6 + 0))
-            Me.Chart1.Series("Acc Y axis").Points.AddY(plot_double_array(CInt(cntr3) * 6 + 1))
-            Me.Chart1.Series("Acc Z axis").Points.AddY(plot_double_array(CInt(cntr3) * 6 + 2))
+            Me.Chart1.Series("Acc X axis").Points.AddY(plot_double_array(cntr3 * 6 + 0))
+            Me.Chart1.Series("Acc Y axis").Points.AddY(plot_double_array(cntr3 * 6 + 1))
+            Me.Chart1.Series("Acc Z axis").Points.AddY(plot_double_array(cntr3 * 6 + 2))
         Next
         For cntr4 = 0 To 99
-            Me.Chart2.Series("Mag X axis").Points.AddY(plot_double_array(CInt(cntr4) * 6 + 3))
-            Me.Chart2.Series("Mag Y axis").Points.AddY(plot_double_array(CInt(cntr4) * 6 + 4))
-            Me.Chart2.Series("Mag Z axis").Points.AddY(plot_double_array(CInt(cntr4) * 6 + 5))
+            Me.Chart2.Series("Mag X axis").Points.AddY(plot_double_array(cntr4 * 6 + 3))
+            Me.Chart2.Series("Mag Y axis").Points.AddY(plot_double_array(cntr4 * 6 + 4))
+            Me.Chart2.Series("Mag Z axis").Points.AddY(plot_double_array(cntr4 * 6 + 5))
         Next
 
 
